@@ -531,6 +531,7 @@ Partial Class Form1
         '
         'SerialPort1
         '
+        Me.SerialPort1.ReadTimeout = 500
         '
         'btnOffset
         '

@@ -149,7 +149,7 @@ Public Class Form1
             X = Y
             Y = SerialPort1.BytesToRead
         Loop
-        SerialPort1.Read(Buf, 0, Y)
+        If Y > 0 Then SerialPort1.Read(Buf, 0, Y)
 
     End Sub
 
@@ -528,7 +528,8 @@ Public Class Form1
 
         'Close serial port for new baud
 
-        SetBaudRate(cmbBaud.SelectedIndex + 1)
+        ' The tenth entry, 230400, is code 0 in both tables.
+        SetBaudRate((cmbBaud.SelectedIndex + 1) Mod 10)
         ' The baud command must go out at the old rate, before the port is closed and reopened at
         ' the new one.
         SerialPort1.Close()
@@ -547,7 +548,7 @@ Public Class Form1
                     Case 9 : SerialPort1.BaudRate = 57600
                 End Select
             Case 0, 2
-                Select Case cmbBaud.SelectedIndex + 1
+                Select Case (cmbBaud.SelectedIndex + 1) Mod 10
                     Case 1 : SerialPort1.BaudRate = 300
                     Case 2 : SerialPort1.BaudRate = 1200
                     Case 3 : SerialPort1.BaudRate = 2400
@@ -921,7 +922,6 @@ Public Class Form1
             SerialPort1.Close()
             If WriteToFile Then chkStreamToFile.Checked = False
             EnableAll(False)
-            SerialPort1.ReadExisting()
         End If
 
         TopDlg = New frmInitMessage()

@@ -19,7 +19,7 @@ Public Class frmSpan
             Range = cmbRange.Items(cmbModel.SelectedIndex)
             ' A 2.000 span gives 0.00004 per count.
             InchesPerCount = Range / 50000
-            Offset = 0
+            Offset = cmbOffset.Items(cmbModel.SelectedIndex)
         Else
             Range = 0.0!
             Offset = 0.0!
