@@ -70,11 +70,33 @@ Namespace NationalInstruments.UI
     End Class
 
     Public Class Axis
-        Public Range As New Range(0, 10)
-        Public Mode As AxisMode = AxisMode.Fixed
+        Private axisRange As New Range(0, 10)
+        Private axisMode As AxisMode = AxisMode.Fixed
         Public InteractionMode As ScaleInteractionMode
         Public ReadOnly MajorDivisions As New MajorDivisions
         Public OriginLineColor As Color = Color.Silver
+        ''' <summary>Raised when the range or the mode changes, so that the graph draws itself again.</summary>
+        Public Event Changed As EventHandler
+
+        Public Property Range() As Range
+            Get
+                Return axisRange
+            End Get
+            Set(ByVal value As Range)
+                axisRange = value
+                RaiseEvent Changed(Me, EventArgs.Empty)
+            End Set
+        End Property
+
+        Public Property Mode() As AxisMode
+            Get
+                Return axisMode
+            End Get
+            Set(ByVal value As AxisMode)
+                axisMode = value
+                RaiseEvent Changed(Me, EventArgs.Empty)
+            End Set
+        End Property
     End Class
 
     Public Class XAxis
@@ -103,6 +125,13 @@ Namespace NationalInstruments.UI
 
     Public Class ItemCollection(Of T)
         Inherits Collection(Of T)
+
+        Public Event ItemAdded As Action(Of T)
+
+        Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As T)
+            MyBase.InsertItem(index, item)
+            RaiseEvent ItemAdded(item)
+        End Sub
 
         Public Sub AddRange(ByVal items As T())
             For Each item As T In items

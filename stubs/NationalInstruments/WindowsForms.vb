@@ -19,6 +19,12 @@ Namespace NationalInstruments.UI.WindowsForms
 
         Public Sub New()
             DoubleBuffered = True
+            AddHandler XAxes.ItemAdded, Sub(axis) AddHandler axis.Changed, AddressOf AxisChanged
+            AddHandler YAxes.ItemAdded, Sub(axis) AddHandler axis.Changed, AddressOf AxisChanged
+        End Sub
+
+        Private Sub AxisChanged(ByVal sender As Object, ByVal e As EventArgs)
+            Invalidate()
         End Sub
 
         Public Sub PlotYAppend(ByVal yValues As Double())
