@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 
 ''' <summary>
 ''' Links /dev/ttyUSB0 to one end of a socat pseudo-terminal pair, puts the sensor stand-in on the
@@ -13,6 +14,7 @@ Public NotInheritable Class Rig
     Public ReadOnly Form As Form1
     ReadOnly Processes As New List(Of Process)
     ReadOnly Timers As New List(Of Timer)
+    Public ReadOnly Messages As New List(Of String)
 
     Public Sub New(ByVal series As String, Optional ByVal counts As String = "10000")
         File.Delete(Port)
@@ -34,19 +36,37 @@ Public NotInheritable Class Rig
 
     ''' <summary>Acts on the next dialog of type T (with that caption, if one is given) once it shows.</summary>
     Public Sub Answer(Of T As Form)(ByVal act As Action(Of T), Optional ByVal caption As String = Nothing)
+        WhenShown(Function(open) TypeOf open Is T AndAlso (caption Is Nothing OrElse open.Text = caption), Sub(open) act(DirectCast(open, T)))
+    End Sub
+
+    ''' <summary>Adds the text of the next message box to Messages, then closes the box.</summary>
+    Public Sub AnswerMessage()
+        WhenShown(Function(open) open.GetType().Name = "MessageBoxForm",
+            Sub(box)
+                Messages.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
+                box.Close()
+            End Sub)
+    End Sub
+
+    Private Sub WhenShown(ByVal wanted As Func(Of Form, Boolean), ByVal act As Action(Of Form))
         Dim poll As New Timer With {.Interval = 100}
         AddHandler poll.Tick,
             Sub()
                 For Each open As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                    If TypeOf open Is T AndAlso open IsNot Form AndAlso open.Visible AndAlso (caption Is Nothing OrElse open.Text = caption) Then
+                    If open IsNot Form AndAlso open.Visible AndAlso wanted(open) Then
                         poll.Stop()
-                        act(DirectCast(open, T))
+                        act(open)
                         Exit For
                     End If
                 Next
             End Sub
         Timers.Add(poll)
         poll.Start()
+    End Sub
+
+    ''' <summary>Clicks a control that has no PerformClick, as the mouse does.</summary>
+    Public Sub Click(ByVal target As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
     End Sub
 
     ''' <summary>Runs the form's messages, and so its timer, until the condition holds.</summary>
@@ -57,6 +77,12 @@ Public NotInheritable Class Rig
             Threading.Thread.Sleep(10)
         Loop
         Assert.True(condition(), "the form did not get there within 10 s")
+    End Sub
+
+    ''' <summary>Runs the form's messages until it has read that many more readings.</summary>
+    Public Sub PumpPoints(ByVal count As Integer)
+        Dim start As Long = Form.lblNumPoints.Text
+        PumpUntil(Function() Form.lblNumPoints.Text >= start + count)
     End Sub
 
     ''' <summary>Picks the series and the model as a user does, then the port, then Initialize.</summary>
