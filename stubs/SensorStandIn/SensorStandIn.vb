@@ -53,9 +53,13 @@ Module SensorStandIn
         Loop
     End Sub
 
-    ''' <summary>The sample interval in ticks of 100 ns: 0.1 ms units, or 5 µs for the AR700.</summary>
+    ''' <summary>
+    ''' The time between readings in ticks of 100 ns: the sample interval (0.1 ms units, or 5 µs
+    ''' for the AR700), but no shorter than the baud rate takes to carry a record of 3 bytes at
+    ''' 10 bits a byte (3.125 ms at 9600 baud, about 320 readings a second).
+    ''' </summary>
     Function IntervalTicks() As Long
-        Return If(Series = "AR700", Interval * 50L, Interval * 1000L)
+        Return Math.Max(If(Series = "AR700", Interval * 50L, Interval * 1000L), 300000000L \ Baud)
     End Function
 
     ''' <summary>Carries out commands sent back to back, each a capital letter and its digits.</summary>
@@ -75,7 +79,7 @@ Module SensorStandIn
                 Case "S" : If number > 0 Then Interval = number
                 Case "M" : MaxExposure = number
                 Case "B"
-                    ' A pseudo-terminal has no line speed: only the report changes.
+                    ' A pseudo-terminal has no line speed: IntervalTicks paces the readings to it.
                     Dim rates As Integer() = If(Series = "AR600",
                         New Integer() {0, 300, 600, 1200, 2400, 4800, 9600, 19200, 38400, 57600},
                         New Integer() {230400, 300, 1200, 2400, 4800, 9600, 19200, 38400, 57600, 115200})

@@ -320,12 +320,15 @@ Public Class Form1Tests
         Using rig As New Rig("AR700")
             rig.Initialize(2, 3)
             rig.Form.chkContinuous.Checked = False
-            rig.Form.numAcqRate.Value = 1250
+            rig.Form.numAcqRate.Value = 2000
             rig.Form.btnSetSampleRate.PerformClick()
-            ' 1 / 1250 s in units of 5 µs.
-            Assert.Contains("Sample Interval: 160", rig.Form.txtSettings.Text)
-            Assert.Equal("1250", rig.Form.lblRate.Text)
+            ' 1 / 2000 s in units of 5 µs.
+            Assert.Contains("Sample Interval: 100", rig.Form.txtSettings.Text)
+            Assert.Equal("2000", rig.Form.lblRate.Text)
             Assert.True(rig.Form.chkUpdateList.Checked)
+            ' At 9600 baud the readings come no faster than the line carries them, and keep coming.
+            rig.Form.chkContinuous.Checked = True
+            rig.PumpPoints(400)
         End Using
     End Sub
 
