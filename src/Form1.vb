@@ -149,6 +149,7 @@ Public Class Form1
             X = Y
             Y = SerialPort1.BytesToRead
         Loop
+        If Y > Buf.Length Then ReDim Buf(Y - 1)
         If Y > 0 Then SerialPort1.Read(Buf, 0, Y)
 
     End Sub
@@ -440,6 +441,7 @@ Public Class Form1
         lblNumScans.Text = Cnt
 
         If Cnt > 0 Then
+            If Cnt * 3 > Array.Length Then ReDim Array(Cnt * 3 - 1)
             SerialPort1.Read(Array, 0, Cnt * 3)
             ' Each reading is three bytes, low byte first and then high byte; the third byte is
             ' not used. Only the newest record sets RawCounts. With Cnt = 4 the bytes read are 0
@@ -621,6 +623,7 @@ Public Class Form1
 
     Private Sub btnStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStop.Click
         SerialPort1.Close()
+        Timer1.Enabled = False
         ' Unchecking the box closes the log file through chkStreamToFile_CheckedChanged.
         If WriteToFile Then chkStreamToFile.Checked = False
         EnableAll(False)
@@ -920,6 +923,7 @@ Public Class Form1
         ' model or port is chosen again.
         If SerialPort1.IsOpen Then
             SerialPort1.Close()
+            Timer1.Enabled = False
             If WriteToFile Then chkStreamToFile.Checked = False
             EnableAll(False)
         End If

@@ -16,6 +16,7 @@ Public Class frmCal
         Dim InBuff(3) As Byte
         Dim wait As Integer
         Dim InCount As Integer = 0
+        Dim Reading As Integer
 
 
         Call SerialPort1.Write("E") 'Send character to Laser
@@ -28,14 +29,14 @@ Public Class frmCal
             wait = wait + 1 'Increment waiting time (loop counter)
         Loop
         'Get Response
-        If wait < 10 Then
+        If InCount >= 3 Then
             'Read incoming character
             i = SerialPort1.Read(InBuff, 0, 3)
             ' The sensor sends the count low byte first, e.g. bytes 16 and 39 give 39*256+16 =
             ' 10000; the third byte is read but not used. Values 50001 to 50004 are error codes,
             ' not distances.
-            Ref = InBuff(1) * 256 + InBuff(0)
-            Select Case Ref
+            Reading = InBuff(1) * 256 + InBuff(0)
+            Select Case Reading
                 Case 50001
                     MsgBox("Target too near")
                 Case 50002
@@ -45,7 +46,9 @@ Public Class frmCal
                 Case 50004
                     MsgBox("Laser off")
                 Case Else
-                    ' The gage block step is shown only after a good reference reading.
+                    ' The gage block step is shown only after a good reference reading, and only
+                    ' a good one is kept in Ref.
+                    Ref = Reading
                     lblInstruct2.Visible = True
                     lblInstruct3.Visible = True
                     lblInstruct4.Visible = True
@@ -75,7 +78,7 @@ Public Class frmCal
             wait = wait + 1 'Increment waiting time (loop counter)
         Loop
         'Get Response
-        If wait < 10 Then
+        If InCount >= 3 Then
             'Read incoming character
             i = SerialPort1.Read(InBuff, 0, 3)
             Gage = InBuff(1) * 256 + InBuff(0)

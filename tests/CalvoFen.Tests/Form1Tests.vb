@@ -329,6 +329,13 @@ Public Class Form1Tests
             ' At 9600 baud the readings come no faster than the line carries them, and keep coming.
             rig.Form.chkContinuous.Checked = True
             rig.PumpPoints(400)
+            ' At 230400 baud each tick, and a stall before continuous mode is turned off, leaves
+            ' more than 1000 bytes waiting.
+            rig.Form.cmbBaud.SelectedIndex = 9
+            rig.PumpPoints(2000)
+            Threading.Thread.Sleep(300)
+            rig.Form.chkContinuous.Checked = False
+            Assert.Contains("Sampling Mode: Off", rig.Form.txtSettings.Text)
         End Using
     End Sub
 
@@ -362,8 +369,12 @@ Public Class Form1Tests
             rig.Answer(Of frmInitMessage)(Sub(message) message.btnClose.PerformClick())
             rig.Form.cmbSeries.SelectedIndex = 2
             Assert.False(rig.Form.SerialPort1.IsOpen)
+            Assert.False(rig.Form.Timer1.Enabled)
             Assert.False(rig.Form.btnInit.Enabled)
             Assert.True(rig.Form.btnMaxExposure.Visible)
+            ' Initializing the first series again starts the readings again.
+            rig.Initialize(0, 2)
+            rig.PumpPoints(3)
         End Using
     End Sub
 
@@ -382,6 +393,40 @@ Public Class Form1Tests
             rig.Form.btnCal.PerformClick()
             ' 0.5 in over the 1000 counts between the two readings, in whichever order they came.
             Assert.Equal(0.0005, Math.Abs(InchesPerCount), 7)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LinearizeKeepsTheLastGoodReferenceWhenMeasuringItAgainFails()
+        Using rig As New Rig("AR200", "10000,50002,9000")
+            rig.Initialize(0, 2)
+            rig.Form.chkContinuous.Checked = False
+            rig.AnswerMessage()
+            rig.Answer(Of frmCal)(
+                Sub(dialog)
+                    ' True when the reading gave a message box.
+                    Dim measure =
+                        Function() As Boolean
+                            Dim said As Integer = rig.Messages.Count
+                            dialog.btnMeasureRef.PerformClick()
+                            If rig.Messages.Count = said Then Return False
+                            rig.AnswerMessage()
+                            Return True
+                        End Function
+                    ' A good reference, then the next failures up to "Target not seen", which
+                    ' always follows the 10000.
+                    Do While measure()
+                    Loop
+                    Do Until measure()
+                    Loop
+                    dialog.numGage.Value = 0.5D
+                    dialog.btnMeasureGage.PerformClick()
+                    dialog.btnDone.PerformClick()
+                End Sub)
+            rig.Form.btnCal.PerformClick()
+            Assert.Equal("Target not seen", rig.Messages.Last())
+            ' 0.5 in over 10000 - 9000 counts.
+            Assert.Equal(0.0005, InchesPerCount, 7)
         End Using
     End Sub
 
