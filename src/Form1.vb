@@ -11,7 +11,7 @@ Public Class Form1
     Dim Points As Long, PrevPoints As Long
     Dim PrevTime, NowTime As DateTime
     Dim TimeDiff As TimeSpan
-    Dim Array(999) As Byte
+    Dim InBuff(999) As Byte
     Dim Scaler As Single
     Dim FormatString As String
     Dim Hold As Boolean
@@ -242,7 +242,7 @@ Public Class Form1
     ''' and graph axes. Returns False when the reply header is not found.
     ''' </summary>
     Private Function ShowV1234() As Boolean
-        Dim Ind As Integer, Cnt As Integer, Buffer As String, Temp As String, Secs As Integer
+        Dim Ind As Integer, Cnt As Integer, Buffer As String, Temp As String, Interval As Integer
 
         SerialPort1.Write("V1234")
 
@@ -327,9 +327,9 @@ Public Class Form1
                     Temp = Temp.Substring(0, Ind)
                 End If
 
-                Secs = Temp
+                Interval = Temp
                 ' The interval is in units of 0.1 ms, so 100 gives 1 / 0.01 = 100 Hz.
-                lblRate.Text = CInt(1 / (Secs * 0.0001))
+                lblRate.Text = CInt(1 / (Interval * 0.0001))
                 ' The X axis spans ten samples per Hz, about 10 s of data; 100 Hz gives 0 to 1000.
                 ' The plot history is sized to the same count.
                 WaveformGraph1.XAxes(0).Range = New Range(0, Val(10 * lblRate.Text))
@@ -367,8 +367,8 @@ Public Class Form1
                 If Ind > 0 Then
                     Temp = Temp.Substring(0, Ind)
                 End If
-                Secs = Temp
-                lblRate.Text = CInt(1 / (Secs * 0.0001))
+                Interval = Temp
+                lblRate.Text = CInt(1 / (Interval * 0.0001))
                 WaveformGraph1.XAxes(0).Range = New Range(0, 10 * Val(lblRate.Text))
                 Ind = Buffer.IndexOf("CONTINUOUS SAMPLING")
                 Temp = Buffer.Substring(Ind + 33, 2)
@@ -401,10 +401,10 @@ Public Class Form1
                 If Ind > 0 Then
                     Temp = Temp.Substring(0, Ind)
                 End If
-                Secs = Temp
+                Interval = Temp
                 ' For this series the interval is in units of 5 µs, so 2000 gives 1 / 0.01 = 100
                 ' Hz.
-                lblRate.Text = CInt(1 / (Secs * 0.000005))
+                lblRate.Text = CInt(1 / (Interval * 0.000005))
                 WaveformGraph1.XAxes(0).Range = New Range(0, 10 * Val(lblRate.Text))
 
                 Ind = Buffer.IndexOf("Sampling Mode")
@@ -441,12 +441,12 @@ Public Class Form1
         lblNumScans.Text = Cnt
 
         If Cnt > 0 Then
-            If Cnt * 3 > Array.Length Then ReDim Array(Cnt * 3 - 1)
-            SerialPort1.Read(Array, 0, Cnt * 3)
+            If Cnt * 3 > InBuff.Length Then ReDim InBuff(Cnt * 3 - 1)
+            SerialPort1.Read(InBuff, 0, Cnt * 3)
             ' Each reading is three bytes, low byte first and then high byte; the third byte is
             ' not used. Only the newest record sets RawCounts. With Cnt = 4 the bytes read are 0
-            ' to 11, so RawCounts = Array(10) * 256 + Array(9); bytes 52 and 18 give 4660.
-            RawCounts = (Array((Cnt * 3) - 2) * 256) + Array((Cnt * 3) - 3)
+            ' to 11, so RawCounts = InBuff(10) * 256 + InBuff(9); bytes 52 and 18 give 4660.
+            RawCounts = (InBuff((Cnt * 3) - 2) * 256) + InBuff((Cnt * 3) - 3)
             txtCounts.Text = RawCounts
             Points = Points + Cnt
             lblNumPoints.Text = Points
@@ -476,7 +476,7 @@ Public Class Form1
                     If Not Hold Then
                         ' NewRel stays in inches, before Scaler and Sign, because Relative mode
                         ' stores it as RelativeVal and subtracts it in inches.
-                        NewRel = (InchesPerCount * ((Array((Cnt * 3) - 2) * 256) + Array((Cnt * 3) - 3))) + Offset - RelativeVal
+                        NewRel = (InchesPerCount * ((InBuff((Cnt * 3) - 2) * 256) + InBuff((Cnt * 3) - 3))) + Offset - RelativeVal
                         ACount = Scaler * NewRel * Sign
                         txtResult.Text = Format(ACount, FormatString)
                         Slide1.Value = ACount
@@ -486,7 +486,7 @@ Public Class Form1
                         ' The loop runs exactly Cnt times even when BufLength is not a multiple of
                         ' 3. For example, 11 bytes give Idx 0, 3 and 6.
                         For Idx As Integer = 0 To BufLength - 3 Step 3
-                            ACount = Sign * Scaler * (InchesPerCount * ((Array(Idx + 1) * 256) + Array(Idx + 0)) + Offset - RelativeVal)
+                            ACount = Sign * Scaler * (InchesPerCount * ((InBuff(Idx + 1) * 256) + InBuff(Idx + 0)) + Offset - RelativeVal)
                             Buffer = Format(ACount, FormatString)
                             If Not chkUpdateList.Checked Then
                                 ' The list holds at most 14 entries, and the oldest is removed
@@ -636,25 +636,25 @@ Public Class Form1
 
     Private Sub chkStreamToFile_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkStreamToFile.CheckedChanged
         If chkStreamToFile.Checked Then
-            Dim Dirs(5) As String, FileName As String, Qty As Integer
-            Dirs(0) = Now.Day
-            Dirs(1) = " "
+            Dim Parts(5) As String, FileName As String, Ind As Integer
+            Parts(0) = Now.Day
+            Parts(1) = " "
             ' Months is filled from index 0, so month 1 maps to entry 0.
-            Dirs(2) = Months(Now.Month - 1)
-            Dirs(3) = " "
-            Dirs(4) = Now.Year
-            Dirs(5) = " "
-            FileName = Dirs(0) & Dirs(1) & Dirs(2) & Dirs(3) & Dirs(4) & Dirs(5)
+            Parts(2) = Months(Now.Month - 1)
+            Parts(3) = " "
+            Parts(4) = Now.Year
+            Parts(5) = " "
+            FileName = Parts(0) & Parts(1) & Parts(2) & Parts(3) & Parts(4) & Parts(5)
             Dim TimeNow As TimeSpan = Now.TimeOfDay
 
 
             ' TimeOfDay text has the form hh:mm:ss.fffffff. The fraction is cut at the first dot,
             ' and the colons become dashes because Windows file names cannot contain colons.
             FileName = FileName & TimeNow.ToString
-            Qty = FileName.IndexOf(".")
+            Ind = FileName.IndexOf(".")
 
-            If Qty > 0 Then
-                FileName = FileName.Substring(0, Qty)
+            If Ind > 0 Then
+                FileName = FileName.Substring(0, Ind)
             End If
 
             FileName = FileName & ".txt"
@@ -786,7 +786,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub btnSelectSpan_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectSpan.Click
+    Private Sub btnSelectSpan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectSpan.Click
         Dim Spec As frmSpan
         Dim Good As Boolean
 
@@ -916,7 +916,7 @@ Public Class Form1
             End If
         End If
     End Sub
-    Private Sub cmbSeries_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSeries.SelectedIndexChanged
+    Private Sub cmbSeries_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSeries.SelectedIndexChanged
 
         Dim TopDlg As frmInitMessage
         ' Changing the series closes the port, stops file logging and disables Initialize until a
