@@ -332,7 +332,7 @@ Public Class Form1
                 lblRate.Text = CInt(1 / (Interval * 0.0001))
                 ' The X axis spans ten samples per Hz, about 10 s of data; 100 Hz gives 0 to 1000.
                 ' The plot history is sized to the same count.
-                WaveformGraph1.XAxes(0).Range = New Range(0, Val(10 * lblRate.Text))
+                WaveformGraph1.XAxes(0).Range = New Range(0, 10 * Val(lblRate.Text))
                 WaveformGraph1.Plots(0).HistoryCapacity = WaveformGraph1.XAxes(0).Range.Maximum
                 Ind = Buffer.IndexOf("CONTINUOUS SAMPLING")
                 Temp = Buffer.Substring(Ind + 33, 2)
@@ -476,7 +476,7 @@ Public Class Form1
                     If Not Hold Then
                         ' NewRel stays in inches, before Scaler and Sign, because Relative mode
                         ' stores it as RelativeVal and subtracts it in inches.
-                        NewRel = (InchesPerCount * ((InBuff((Cnt * 3) - 2) * 256) + InBuff((Cnt * 3) - 3))) + Offset - RelativeVal
+                        NewRel = (InchesPerCount * RawCounts) + Offset - RelativeVal
                         ACount = Scaler * NewRel * Sign
                         txtResult.Text = Format(ACount, FormatString)
                         Slide1.Value = ACount
@@ -486,7 +486,7 @@ Public Class Form1
                         ' The loop runs exactly Cnt times even when BufLength is not a multiple of
                         ' 3. For example, 11 bytes give Idx 0, 3 and 6.
                         For Idx As Integer = 0 To BufLength - 3 Step 3
-                            ACount = Sign * Scaler * (InchesPerCount * ((InBuff(Idx + 1) * 256) + InBuff(Idx + 0)) + Offset - RelativeVal)
+                            ACount = Sign * Scaler * (InchesPerCount * ((InBuff(Idx + 1) * 256) + InBuff(Idx)) + Offset - RelativeVal)
                             Buffer = Format(ACount, FormatString)
                             If Not chkUpdateList.Checked Then
                                 ' The list holds at most 14 entries, and the oldest is removed
@@ -591,7 +591,7 @@ Public Class Form1
 
             Case 2
                 ' Here 5 Hz gives 0.2 s / 0.000005 = 40000 units.
-                SR = (1 / numAcqRate.Value) / 5.0E-06
+                SR = (1 / numAcqRate.Value) / 0.000005
                 Interval = SR
 
         End Select

@@ -12,7 +12,6 @@ Public Class frmCal
 
     Private Sub btnMeasureRef_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMeasureRef.Click
 
-        Dim i As Integer
         Dim InBuff(3) As Byte
         Dim wait As Integer
         Dim InCount As Integer = 0
@@ -31,7 +30,7 @@ Public Class frmCal
         'Get Response
         If InCount >= 3 Then
             'Read incoming character
-            i = SerialPort1.Read(InBuff, 0, 3)
+            SerialPort1.Read(InBuff, 0, 3)
             ' The sensor sends the count low byte first, e.g. bytes 16 and 39 give 39*256+16 =
             ' 10000; the third byte is read but not used. Values 50001 to 50004 are error codes,
             ' not distances.
@@ -63,7 +62,6 @@ Public Class frmCal
 
     Private Sub btnMeasureGage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMeasureGage.Click
 
-        Dim i As Integer
         Dim InBuff(3) As Byte
         Dim wait As Integer
         Dim InCount As Integer = 0
@@ -80,7 +78,7 @@ Public Class frmCal
         'Get Response
         If InCount >= 3 Then
             'Read incoming character
-            i = SerialPort1.Read(InBuff, 0, 3)
+            SerialPort1.Read(InBuff, 0, 3)
             Gage = InBuff(1) * 256 + InBuff(0)
             Select Case Gage
                 Case 50001

@@ -21,8 +21,8 @@ Public Class frmSpan
             InchesPerCount = Range / 50000
             Offset = cmbOffset.Items(cmbModel.SelectedIndex)
         Else
-            Range = 0.0!
-            Offset = 0.0!
+            Range = 0
+            Offset = 0
         End If
         Me.Close()
     End Sub
