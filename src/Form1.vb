@@ -429,7 +429,7 @@ Public Class Form1
     ''' </summary>
     Private Sub Timer1_Elapsed(ByVal sender As Object, ByVal e As ElapsedEventArgs) Handles Timer1.Elapsed
 
-        Dim BufLength, RawCounts As Integer, ACount As Single, Cnt As Integer, ValS As Single
+        Dim BufLength, RawCounts As Integer, Distance As Single, Cnt As Integer, Throughput As Single
         Dim Buffer As String
 
         BufLength = SerialPort1.BytesToRead
@@ -477,17 +477,17 @@ Public Class Form1
                         ' NewRel stays in inches, before Scaler and Sign, because Relative mode
                         ' stores it as RelativeVal and subtracts it in inches.
                         NewRel = (InchesPerCount * RawCounts) + Offset - RelativeVal
-                        ACount = Scaler * NewRel * Sign
-                        txtResult.Text = Format(ACount, FormatString)
-                        Slide1.Value = ACount
+                        Distance = Scaler * NewRel * Sign
+                        txtResult.Text = Format(Distance, FormatString)
+                        Slide1.Value = Distance
                         If RawCounts = 50000 Then txtResult.Text = txtResult.Text & " Upper Limit"
                         If RawCounts = 0 Then txtResult.Text = txtResult.Text & " Lower Limit"
 
                         ' The loop runs exactly Cnt times even when BufLength is not a multiple of
                         ' 3. For example, 11 bytes give Idx 0, 3 and 6.
                         For Idx As Integer = 0 To BufLength - 3 Step 3
-                            ACount = Sign * Scaler * (InchesPerCount * ((InBuff(Idx + 1) * 256) + InBuff(Idx)) + Offset - RelativeVal)
-                            Buffer = Format(ACount, FormatString)
+                            Distance = Sign * Scaler * (InchesPerCount * ((InBuff(Idx + 1) * 256) + InBuff(Idx)) + Offset - RelativeVal)
+                            Buffer = Format(Distance, FormatString)
                             If Not chkUpdateList.Checked Then
                                 ' The list holds at most 14 entries, and the oldest is removed
                                 ' first.
@@ -495,7 +495,7 @@ Public Class Form1
                                 ListBox1.Items.Add(Buffer)
                             End If
                             If WriteToFile Then TextStream.WriteLine(Buffer)
-                            If WriteToChart Then ChartData(Idx / 3) = ACount
+                            If WriteToChart Then ChartData(Idx / 3) = Distance
                         Next
                         If WriteToChart Then WaveformGraph1.PlotYAppend(ChartData)
                     End If
@@ -508,8 +508,8 @@ Public Class Form1
                 LoopCounter = 0
                 NowTime = Now()
                 TimeDiff = NowTime.Subtract(PrevTime)
-                ValS = ((Points - PrevPoints) * 1000) / TimeDiff.TotalMilliseconds
-                lblAcqRate.Text = Format(ValS, "###0.0")
+                Throughput = ((Points - PrevPoints) * 1000) / TimeDiff.TotalMilliseconds
+                lblAcqRate.Text = Format(Throughput, "###0.0")
                 PrevTime = NowTime
                 PrevPoints = Points
                 If WriteToFile Then TextStream.Flush()
